@@ -1,0 +1,174 @@
+''' <summary>One test a job, through Form1 as the program starts it, on the MariaDB stand-in.</summary>
+Public Class Form1Tests
+
+    <Fact>
+    Sub Start_tworzy_tabele_i_wczytuje_towary()
+        Dim f As Form1 = Nowy_Form1()
+        Assert.NotNull(Sql("SELECT object_id FROM sys.objects WHERE object_id = dbo.OBJECT_ID('[dbo].[JK_EPREL_MOD]')"))
+        Assert.StartsWith("EPREL [DEMO ver.", f.Text)
+        ' The default filter keeps active goods (Twr_NieAktywny = 0) of type 1.
+        Assert.Equal(3, f.ComboBox_TwrOPT.Items.Count)
+        Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Przegladanie_drzewa_z_bazy()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw B")
+        f.Close()
+        f = Pokaz(New Form1)
+        Dim zestaw As TreeNode = f.TreeView1.Nodes(0).Nodes(0)
+        Assert.Equal("Zestaw B[Do wysłania][" & Dzis & "]", zestaw.Text)
+        Assert.Same(zestaw, f.TreeView1.SelectedNode)
+        Assert.True(zestaw.IsExpanded)
+        Assert.Equal("Zestaw B", f.TextBox_Nazwa_Zestawu.Text)
+        Assert.False(f.GroupBox_Model.Enabled)
+
+        f.TreeView1.SelectedNode = zestaw.Nodes(0).Nodes(0).Nodes(1)
+        Assert.Same(zestaw.Nodes(0), f.TreeView1.SelectedNode)
+        Assert.Equal("REF1", f.TextBox_Ref_Znaku_Tow.Text)
+        Assert.Equal("01-006-013-03-20", f.ComboBox_TwrOPT.Text)
+        Assert.False(f.DateTimePicker_Data_DO.Checked)
+        Assert.True(f.GroupBox_Model.Enabled)
+        Assert.Equal("Zestaw B", f.TextBox_Nazwa_Zestawu.Text)
+
+        f.Button_Zwin.PerformClick()
+        Assert.False(zestaw.IsExpanded)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Dodanie_zestawu()
+        Dim f As Form1 = Nowy_Form1()
+        f.Button_Dodaj_Zestaw.PerformClick()
+        f.TextBox_Nazwa_Zestawu.Text = "Zestaw A"
+        f.Button_Zapisz.PerformClick()
+        Assert.Equal("Zestaw A", Sql("SELECT JK_EPREL_ZES_Nazwa FROM dbo.JK_EPREL_ZES WHERE JK_EPREL_ZES_Status = 'Do wysłania'"))
+        Assert.Equal("Zestaw A[Do wysłania][" & Dzis & "]", f.TreeView1.Nodes(0).Nodes(0).Text)
+        Assert.True(f.Button_Dodaj_Model.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Dodanie_modelu()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw M", "\tmp\a.pdf")
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM dbo.JK_EPREL_MOD WHERE JK_EPREL_MOD_RefZnakuTow = 'REF1' AND JK_EPREL_MOD_Dokumentacja_6 = '\tmp\a.pdf' AND JK_EPREL_MOD_Energia = '12.5'"))
+        Dim model As TreeNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal("Model [REF1][01-006-013-03-20]", model.Text)
+        Assert.Same(model, f.TreeView1.SelectedNode)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Edycja_i_zapis_modelu_i_zestawu()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw E")
+        f.TextBox_Ref_Znaku_Tow.Text = "REF2"
+        f.DateTimePicker_Data_DO.Value = New Date(2030, 1, 31)
+        f.DateTimePicker_Data_DO.Checked = True
+        f.TextBox_Nazwa_Zestawu.Text = "Zestaw E2"
+        f.Button_Zapisz.PerformClick()
+        Assert.Equal("REF2", Sql("SELECT JK_EPREL_MOD_RefZnakuTow FROM dbo.JK_EPREL_MOD WHERE JK_EPREL_MOD_Data_DO_jest = 1 AND JK_EPREL_MOD_Data_DO = '2030-01-31'"))
+        Assert.Equal("Zestaw E2", Sql("SELECT JK_EPREL_ZES_Nazwa FROM dbo.JK_EPREL_ZES"))
+        Dim zestaw As TreeNode = f.TreeView1.Nodes(0).Nodes(0)
+        Assert.Equal("Zestaw E2[Do wysłania][" & Dzis & "]", zestaw.Text)
+        Assert.Equal("Data zakończenia sprzedaży [2030-01-31](optional)", zestaw.Nodes(0).Nodes(0).Nodes(3).Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Ustawienia_zapisane_i_odczytane()
+        Dim f As Form1 = Nowy_Form1()
+        Dim etykieta As String = "Filtr SQL dla listy towarów Optimy"
+        Dim wierszy As Integer
+        Przy_Dialogu(Of Form_Opcje)(Sub(opcje)
+                                       wierszy = opcje.DataGridView_Opcje.Rows.Count
+                                       For Each wiersz As DataGridViewRow In opcje.DataGridView_Opcje.Rows
+                                           If wiersz.Cells(0).Value = etykieta Then wiersz.Cells(1).Value = "Twr_Typ = 2"
+                                       Next
+                                       opcje.Button_OK.PerformClick()
+                                   End Sub)
+        f.MainMenuStrip.Items(0).PerformClick()
+        Try
+            Assert.Equal(16, wierszy)
+            Assert.Equal("Twr_Typ = 2", JK_Rejestry.Rejestr_Odczytaj(etykieta, False))
+            f.Close()
+            f = Pokaz(New Form1)
+            Assert.Equal(1, f.ComboBox_TwrOPT.Items.Count)
+        Finally
+            JK_Rejestry.Rejestr_Zapisz(etykieta, "Twr_NieAktywny = 0 and Twr_Typ = 1")
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Sub Generowanie_za_sprawdzeniem_wersji_demo()
+        Dim eksport As String = "/tmp/jk_eprel_test"
+        If Directory.Exists(eksport) Then Directory.Delete(eksport, True)
+        Directory.CreateDirectory(eksport)
+        File.WriteAllText("/tmp/jk_eprel_zal.pdf", "PDF")
+        JK_Rejestry.Rejestr_Zapisz("Ścieżka do folderu zapisu plików XML", "\tmp\jk_eprel_test")
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw G", "\tmp\jk_eprel_zal.pdf")
+
+        Dim komunikat As String = ""
+        Przy_Dialogu(Of Form_Komunikat)(Sub(okno)
+                                            komunikat = okno.Label_Tekst.Text
+                                            okno.Close()
+                                        End Sub)
+        f.Button_Generuj.PerformClick()
+        Assert.Contains("Wersja DEMO nie generuje dokumentów!", komunikat)
+        Assert.Empty(Directory.GetFileSystemEntries(eksport))
+
+        ' Past the licence check: the test sets the flag itself.
+        _Czy_Wersja_Demo = False
+        Try
+            f.Button_Generuj.PerformClick()
+        Finally
+            _Czy_Wersja_Demo = True
+        End Try
+        Dim folder As String = eksport & "/Zestaw G_" & Dzis
+        Dim xml As String = File.ReadAllText(folder & "/Zestaw G_" & Dzis & ".xml")
+        Assert.Contains("REQUEST_ID=""Zestaw G[" & Dzis & "]""", xml)
+        Assert.Contains("<SUPPLIER_NAME_OR_TRADEMARK>Dostawca</SUPPLIER_NAME_OR_TRADEMARK>", xml)
+        Assert.Contains("<WEIGHTED_ENERGY_CONS>13</WEIGHTED_ENERGY_CONS>", xml)
+        Assert.Contains("<FILE_PATH>/REF1/jk_eprel_zal.pdf</FILE_PATH>", xml)
+        Assert.Equal("PDF", File.ReadAllText(folder & "/REF1/jk_eprel_zal.pdf"))
+        Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(folder & ".zip")
+            Assert.True(zip.ContainsEntry("REF1/jk_eprel_zal.pdf"))
+            Assert.True(zip.ContainsEntry("Zestaw G_" & Dzis & ".xml"))
+        End Using
+        Assert.Equal("Wysłany", Sql("SELECT JK_EPREL_ZES_Status FROM dbo.JK_EPREL_ZES"))
+        ' Sent sets leave the tree, which shows only sets to send.
+        Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Odblokowanie_wyslanego_zestawu()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw O")
+        Sql("UPDATE dbo.JK_EPREL_ZES SET JK_EPREL_ZES_Status = 'Wysłany'")
+        f.Button_Odblokuj.PerformClick()
+        Assert.Equal("Do wysłania", Sql("SELECT JK_EPREL_ZES_Status FROM dbo.JK_EPREL_ZES"))
+        Assert.Equal("Zestaw O[Do wysłania][" & Dzis & "]", f.TreeView1.Nodes(0).Nodes(0).Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Filtr_zestawow_anulowanych()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw X")
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
+        f.CheckBox_Anulowany.Checked = True
+        f.Button_Zapisz.PerformClick()
+        f.CheckBox_Anulowane.Checked = True
+        Assert.Equal("Zestaw X[Do wysłania][" & Dzis & "][Anulowany]", f.TreeView1.Nodes(0).Nodes(0).Text)
+        f.CheckBox_Anulowane.Checked = False
+        Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
+        f.Close()
+    End Sub
+
+End Class
