@@ -400,7 +400,7 @@ Partial Public Class Form1
         TreeNode27.Tag = "ZESTAW"
         TreeNode27.Text = "Zestaw nr 1 [Do wysłania][2019-06-04][REQUEST_ID]"
         TreeNode28.Name = "Node0"
-        TreeNode28.Tag = "ZESTAWY"
+        TreeNode28.Tag = New Object() {"ZESTAWY", 0}
         TreeNode28.Text = "Zestawy danych"
         Me.TreeView1.Nodes.AddRange(New System.Windows.Forms.TreeNode() {TreeNode28})
         Me.TreeView1.ShowNodeToolTips = True

@@ -121,7 +121,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button_Towary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Towary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Towary_OPT.Click
         Dim Form2 As New Form2
         Form2.ShowDialog(Me)
         _Towary = Tabela_Select("*, isnull(Twi_Ilosc,0) as Ilosc", "TwrIlosci RIGHT OUTER JOIN Towary ON TwrIlosci.Twi_TwrKod = Towary.Twr_Kod", "Twr_NieAktywny = 0", "Twr_Nazwa", False, 0)

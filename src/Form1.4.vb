@@ -244,16 +244,21 @@ Partial Public Class Form1
         End If
 
         ' Every path through the save ends with the editing controls enabled again.
+        Wlacz_Edycje()
+
+        ' The form is reloaded from the node that is now selected: the new set, the new model, or
+        ' the edited node.
+        TreeView1_AfterSelect_pom(TreeView1.SelectedNode)
+    End Sub
+
+    ''' <summary>The editing controls as a save and a cancel leave them.</summary>
+    Private Sub Wlacz_Edycje()
         GroupBox_Model.Enabled = True
         Button_Dodaj_Zestaw.Enabled = True
         Button_Dodaj_Model.Enabled = True
         Button_Zapisz.Enabled = True
         Button_Anuluj_Zmiany.Enabled = True
         Button_Generuj.Enabled = True
-
-        ' The form is reloaded from the node that is now selected: the new set, the new model, or
-        ' the edited node.
-        TreeView1_AfterSelect_pom(TreeView1.SelectedNode)
     End Sub
 
 End Class

@@ -192,7 +192,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CheckBox_Anulowane_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_Anulowane.CheckedChanged
+    Private Sub CheckBox_Anulowane_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_Anulowane.CheckedChanged, CheckBox_DoWyslania.CheckedChanged
         ' No reload while _load is True.
         If _load = True Then Exit Sub
 

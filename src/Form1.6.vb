@@ -72,4 +72,38 @@ Partial Public Class Form1
         Form_Status_Dodaj_Opis("Zapisano: " & folder & ".zip", False)
     End Sub
 
+    Private Sub CheckBox_Generuj_Label_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Generuj_Label.CheckedChanged
+        CheckBox_Generuj_Label.Text = IIf(CheckBox_Generuj_Label.Checked, "Tak", "Nie")
+    End Sub
+
+    ''' <summary>
+    ''' With one shared file, slot 1 serves all six (the save writes it into each), so slots 2 to 6
+    ''' are closed; without it each slot takes its own file.
+    ''' </summary>
+    Private Sub CheckBox_WspolnyZalacznik_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_WspolnyZalacznik.CheckedChanged
+        For Each kontrolka As Control In {TextBox_Zalacznik_2, TextBox_Zalacznik_3, TextBox_Zalacznik_4, TextBox_Zalacznik_5, TextBox_Zalacznik_6,
+                                          Button_Zalacznik_2, Button_Zalacznik_3, Button_Zalacznik_4, Button_Zalacznik_5, Button_Zalacznik_6}
+            kontrolka.Enabled = Not CheckBox_WspolnyZalacznik.Checked
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Picks the attachment file of the button's own slot. The program keeps paths in Windows form,
+    ''' which generation splits at "\", so another folder separator is turned into "\".
+    ''' </summary>
+    Private Sub Button_Zalacznik_Click(sender As Object, e As EventArgs) Handles Button_Zalacznik_1.Click, Button_Zalacznik_2.Click, Button_Zalacznik_3.Click, Button_Zalacznik_4.Click, Button_Zalacznik_5.Click, Button_Zalacznik_6.Click
+        Dim pole As Control = GroupBox_Dokumentacja.Controls(sender.Name.Replace("Button_", "TextBox_"))
+        Using dialog As New OpenFileDialog
+            If dialog.ShowDialog(Me) = DialogResult.OK Then pole.Text = dialog.FileName.Replace(System.IO.Path.DirectorySeparatorChar, "\")
+        End Using
+    End Sub
+
+    ''' <summary>Drops the new set or model being entered and the unsaved edits, and shows the selected node again.</summary>
+    Private Sub Button_Anuluj_Zmiany_Click(sender As Object, e As EventArgs) Handles Button_Anuluj_Zmiany.Click
+        _Nowy_Zestaw = False
+        _Nowy_Model = False
+        Wlacz_Edycje()
+        TreeView1_AfterSelect_pom(If(TreeView1.SelectedNode, TreeView1.Nodes(0)))
+    End Sub
+
 End Class

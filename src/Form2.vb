@@ -4,7 +4,7 @@ Imports JK_Bibliotekax_4
 Public Class Form2
     Inherits Form
 
-    Friend ReadOnly DataGridView_Towary As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
+    Friend ReadOnly DataGridView_Towary As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
 
     Public Sub New()
         Text = "Towary w Optimie"

@@ -33,6 +33,13 @@ Public Class Form1Tests
         Assert.True(f.GroupBox_Model.Enabled)
         Assert.Equal("Zestaw B", f.TextBox_Nazwa_Zestawu.Text)
 
+        ' The root has no data of its own: selecting it disables editing and stays selected.
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Assert.Same(f.TreeView1.Nodes(0), f.TreeView1.SelectedNode)
+        Assert.False(f.TextBox_Nazwa_Zestawu.Enabled)
+        Assert.False(f.GroupBox_Model.Enabled)
+        Assert.False(f.Button_Zapisz.Enabled)
+
         f.Button_Zwin.PerformClick()
         Assert.False(zestaw.IsExpanded)
         f.Close()
@@ -158,8 +165,15 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub Filtr_zestawow_anulowanych()
+    Sub Filtr_zestawow_do_wyslania_i_anulowanych()
         Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw W")
+        Sql("UPDATE dbo.JK_EPREL_ZES SET JK_EPREL_ZES_Status = 'Wysłany'")
+        f.CheckBox_DoWyslania.Checked = False
+        Assert.Equal("Zestaw W[Wysłany][" & Dzis & "]", f.TreeView1.Nodes(0).Nodes(0).Text)
+        f.CheckBox_DoWyslania.Checked = True
+        Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
+
         Dodaj_Zestaw_Z_Modelem(f, "Zestaw X")
         f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
         f.CheckBox_Anulowany.Checked = True
@@ -168,6 +182,72 @@ Public Class Form1Tests
         Assert.Equal("Zestaw X[Do wysłania][" & Dzis & "][Anulowany]", f.TreeView1.Nodes(0).Nodes(0).Text)
         f.CheckBox_Anulowane.Checked = False
         Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Lista_towarow_Optimy()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw T")
+        Dim towary As New List(Of String)
+        Przy_Dialogu(Of Form2)(Sub(okno)
+                                   For Each wiersz As DataGridViewRow In okno.DataGridView_Towary.Rows
+                                       towary.Add(wiersz.Cells("Twr_Kod").Value)
+                                   Next
+                                   okno.Close()
+                               End Sub)
+        f.Button_Towary_OPT.PerformClick()
+        Assert.Equal({"01-006-013-03-20", "01-007-014-03-20", "01-008-015-03-20"}, towary)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Etykieta_Tak_Nie()
+        Dim f As Form1 = Nowy_Form1()
+        f.CheckBox_Generuj_Label.Checked = True
+        Assert.Equal("Tak", f.CheckBox_Generuj_Label.Text)
+        f.CheckBox_Generuj_Label.Checked = False
+        Assert.Equal("Nie", f.CheckBox_Generuj_Label.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Zalaczniki_wspolny_lub_kazdy_swoj()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw Z")
+        File.WriteAllText("/tmp/jk_eprel_zal3.pdf", "PDF")
+        f.CheckBox_WspolnyZalacznik.Checked = False
+        Assert.True(f.TextBox_Zalacznik_6.Enabled)
+        Assert.True(f.Button_Zalacznik_3.Enabled)
+        Przy_Dialogu(Of Form)(Sub(okno)
+                                  For Each kontrolka As Control In okno.Controls
+                                      If kontrolka.GetType() Is GetType(ComboBox) Then kontrolka.Text = "/tmp/jk_eprel_zal3.pdf"
+                                  Next
+                                  CType(okno.AcceptButton, Button).PerformClick()
+                              End Sub, Function(okno) okno.AcceptButton IsNot Nothing)
+        f.Button_Zalacznik_3.PerformClick()
+        Assert.Equal("\tmp\jk_eprel_zal3.pdf", f.TextBox_Zalacznik_3.Text)
+        Assert.Equal("", f.TextBox_Zalacznik_2.Text)
+        f.CheckBox_WspolnyZalacznik.Checked = True
+        Assert.False(f.TextBox_Zalacznik_2.Enabled)
+        Assert.False(f.Button_Zalacznik_6.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Anulowanie_zmian()
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw C")
+        f.Button_Dodaj_Zestaw.PerformClick()
+        f.TextBox_Nazwa_Zestawu.Text = "Porzucony"
+        f.Button_Anuluj_Zmiany.PerformClick()
+        Assert.Equal("Zestaw C", f.TextBox_Nazwa_Zestawu.Text)
+        Assert.True(f.Button_Dodaj_Zestaw.Enabled)
+        Assert.True(f.Button_Dodaj_Model.Enabled)
+        ' Nothing new is saved once the entry is dropped.
+        f.Button_Zapisz.PerformClick()
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM dbo.JK_EPREL_ZES"))
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM dbo.JK_EPREL_MOD"))
         f.Close()
     End Sub
 

@@ -40,12 +40,12 @@ Module Pomoc
         f.Button_Zapisz.PerformClick()
     End Sub
 
-    ''' <summary>Runs akcja on the next modal dialog of type T once it is open; akcja closes it.</summary>
-    Sub Przy_Dialogu(Of T As Form)(ByVal akcja As Action(Of T))
+    ''' <summary>Runs akcja on the next dialog of type T (that warunek accepts) once it is open; akcja closes it.</summary>
+    Sub Przy_Dialogu(Of T As Form)(ByVal akcja As Action(Of T), Optional ByVal warunek As Func(Of Form, Boolean) = Nothing)
         Dim zegar As New Timer With {.Interval = 200}
         AddHandler zegar.Tick, Sub()
                                    For Each okno As Form In Application.OpenForms
-                                       If TypeOf okno Is T AndAlso okno.Visible Then
+                                       If TypeOf okno Is T AndAlso okno.Visible AndAlso (warunek Is Nothing OrElse warunek(okno)) Then
                                            zegar.Stop()
                                            akcja(CType(okno, T))
                                            Exit For
