@@ -29,9 +29,14 @@ Public Module Module_JK_Tabele
         End Try
     End Sub
 
-    Private Function Polecenie(ByVal _Polaczenie As MySqlConnection, ByVal _SQL As String, ByVal _Timeout As Integer) As MySqlCommand
+    Private Function Polecenie(ByVal _Polaczenie As MySqlConnection, ByVal _SQL As String, ByVal _Timeout As Integer, Optional ByVal _Parametry As Dictionary(Of String, Object) = Nothing) As MySqlCommand
         Dim cmd As New MySqlCommand(_SQL, _Polaczenie)
         cmd.CommandTimeout = _Timeout
+        If _Parametry IsNot Nothing Then
+            For Each parametr As KeyValuePair(Of String, Object) In _Parametry
+                cmd.Parameters.AddWithValue(parametr.Key, parametr.Value)
+            Next
+        End If
         Return cmd
     End Function
 
@@ -49,14 +54,15 @@ Public Module Module_JK_Tabele
     ''' <summary>
     ''' Runs the query and returns its rows; an empty table on an error. With _Do_Statusu the
     ''' command is written to the status window; _Timeout is in seconds, 0 for no limit.
+    ''' _Parametry gives the values of the query's parameters by name ("@Kod").
     ''' </summary>
-    Public Function Tabela_WykonajPolecenie_ExecuteReader(ByVal _SQL As String, ByVal _Do_Statusu As Boolean, ByVal _Timeout As Integer) As DataTable
+    Public Function Tabela_WykonajPolecenie_ExecuteReader(ByVal _SQL As String, ByVal _Do_Statusu As Boolean, ByVal _Timeout As Integer, Optional ByVal _Parametry As Dictionary(Of String, Object) = Nothing) As DataTable
         Dim tabela As New DataTable
         If _Do_Statusu Then Form_Status_Dodaj_Opis(_SQL, False)
         Try
             Using polaczenie As New MySqlConnection(_Connection_String)
                 polaczenie.Open()
-                Using reader As MySqlDataReader = Polecenie(polaczenie, _SQL, _Timeout).ExecuteReader()
+                Using reader As MySqlDataReader = Polecenie(polaczenie, _SQL, _Timeout, _Parametry).ExecuteReader()
                     tabela.Load(reader)
                 End Using
             End Using

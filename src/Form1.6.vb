@@ -106,4 +106,30 @@ Partial Public Class Form1
         TreeView1_AfterSelect_pom(If(TreeView1.SelectedNode, TreeView1.Nodes(0)))
     End Sub
 
+    ''' <summary>
+    ''' Fills the model's fields from the attributes of the Optima goods in ComboBox_TwrOPT. The
+    ''' attribute id of each field is its "Id atrybutu dla: ..." setting, the settings from the
+    ''' third on in DGV_Par_Dodatkowe, in the order of the fields below; a setting of 0, or an
+    ''' attribute the goods don't have, leaves its field as it is. Nothing is saved here.
+    ''' </summary>
+    Private Sub Button_Uzupelnij_Z_OPT_Click(sender As Object, e As EventArgs) Handles Button_Uzupelnij_Z_OPT.Click
+        Dim pola As Control() = {TextBox_Rozp_UE, DateTimePicker_Data_OD, DateTimePicker_Data_DO, ComboBox_Grupa, TextBox_Ref_Znaku_Tow, TextBox_Nazwa_Dostawcy, TextBox_Zuzycie, ComboBox_Klasa,
+                                 TextBox_Zalacznik_1, TextBox_Zalacznik_2, TextBox_Zalacznik_3, TextBox_Zalacznik_4, TextBox_Zalacznik_5, TextBox_Zalacznik_6}
+        For i As Integer = 0 To pola.Length - 1
+            Dim id_atrybutu As Integer = Val(JK_Rejestry.Rejestr_Odczytaj(DGV_Par_Dodatkowe(i + 2)(0), False))
+            If id_atrybutu = 0 Then Continue For
+
+            Dim tabela As DataTable = Tabela_WykonajPolecenie_ExecuteReader("SELECT TwA_WartoscTxt FROM CDN.TwrAtrybuty INNER JOIN CDN.Towary ON TwA_TwrId = Twr_TwrId WHERE Twr_Kod = @Kod AND TwA_DeAId = @Atrybut", False, 0,
+                                                                            New Dictionary(Of String, Object) From {{"@Kod", ComboBox_TwrOPT.Text}, {"@Atrybut", id_atrybutu}})
+            If tabela.Rows.Count = 0 Then Continue For
+
+            If TypeOf pola(i) Is DateTimePicker Then
+                CType(pola(i), DateTimePicker).Value = CDate(tabela.Rows(0)(0))
+                CType(pola(i), DateTimePicker).Checked = True
+            Else
+                pola(i).Text = tabela.Rows(0)(0) & ""
+            End If
+        Next
+    End Sub
+
 End Class

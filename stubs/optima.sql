@@ -52,3 +52,21 @@ INSERT IGNORE INTO cdn.Firma VALUES
     (1120, 'ul. Świetlna 5, 00-001 Warszawa'),
     (1155, '+48 22 123 45 67'),
     (2221, 'biuro@przyklad.pl');
+
+-- Goods attributes (TwA_DeAId: the attribute's id in Optima). Ids 101-114 stand for the fields
+-- that JK_EPREL's "Id atrybutu dla: ..." settings name, in their order: 101 Rozporządzenie UE,
+-- 102/103 sales start/end, 104 group, 105 trademark ref., 106 supplier, 107 energy, 108 class,
+-- 109-114 the six documentation files. The second goods lack some of them.
+CREATE TABLE IF NOT EXISTS cdn.TwrAtrybuty (
+    TwA_TwAId INT AUTO_INCREMENT PRIMARY KEY,
+    TwA_TwrId INT NOT NULL,
+    TwA_DeAId INT NOT NULL,
+    TwA_WartoscTxt VARCHAR(1024) NOT NULL,
+    UNIQUE (TwA_TwrId, TwA_DeAId)
+);
+INSERT IGNORE INTO cdn.TwrAtrybuty (TwA_TwrId, TwA_DeAId, TwA_WartoscTxt) VALUES
+    (1, 101, 'EU_2019_2015'), (1, 102, '2024-03-01'), (1, 103, '2030-12-31'),
+    (1, 104, 'Electrical lamps'), (1, 105, 'LED-E27-10W'), (1, 106, 'Przykładowa Firma'),
+    (1, 107, '10.4'), (1, 108, 'A++'), (1, 109, '\tmp\eprel_dokumentacja\LED-E27-10W.pdf'),
+    (2, 101, 'EU_2019_2015'), (2, 102, '2024-06-01'), (2, 105, 'LED-GU10-5W'),
+    (2, 107, '4.6'), (2, 108, 'A+');
