@@ -60,9 +60,11 @@ Partial Public Class Form1
     ''' <summary>
     ''' Writes the set's XML into its export folder (_path_XML0, left by JK_XML_Dokumenty) and
     ''' packs the folder, the XML with the model folders and their attachments, into one zip
-    ''' beside it, the form in which the register takes a set with its documentation.
+    ''' beside it, the form in which the register takes a set with its documentation. Without the
+    ''' export folder JK_XML_Dokumenty has already told the user, and nothing is written.
     ''' </summary>
     Private Sub Zapis_Pliku_XML(ByVal _XML As String)
+        If Not System.IO.Directory.Exists(_path_XML0) Then Exit Sub
         Dim folder As String = Mid(_path_XML0, 1, Len(_path_XML0) - 1)
         System.IO.File.WriteAllText(_path_XML0 & Mid(folder, InStrRev(folder, "\") + 1) & ".xml", _XML, System.Text.Encoding.UTF8)
         Using zip As New ZipFile(System.Text.Encoding.UTF8)

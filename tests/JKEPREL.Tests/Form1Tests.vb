@@ -139,6 +139,9 @@ Public Class Form1Tests
         Dim folder As String = eksport & "/Zestaw G_" & Dzis
         Dim xml As String = File.ReadAllText(folder & "/Zestaw G_" & Dzis & ".xml")
         Assert.Contains("REQUEST_ID=""Zestaw G[" & Dzis & "]""", xml)
+        Assert.Contains("OPERATION_TYPE=""REGISTER_PRODUCT_MODEL""", xml)
+        Assert.Contains("<CONSIDER_GENERATED_LABEL_AS_PROVIDED>true</CONSIDER_GENERATED_LABEL_AS_PROVIDED>", xml)
+        Assert.DoesNotContain("ON_MARKET_END_DATE", xml)
         Assert.Contains("<SUPPLIER_NAME_OR_TRADEMARK>Dostawca</SUPPLIER_NAME_OR_TRADEMARK>", xml)
         Assert.Contains("<WEIGHTED_ENERGY_CONS>13</WEIGHTED_ENERGY_CONS>", xml)
         Assert.Contains("<FILE_PATH>/REF1/jk_eprel_zal.pdf</FILE_PATH>", xml)
@@ -248,6 +251,57 @@ Public Class Form1Tests
         f.Button_Zapisz.PerformClick()
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM dbo.JK_EPREL_ZES"))
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM dbo.JK_EPREL_MOD"))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Generowanie_bez_folderu_eksportu()
+        JK_Rejestry.Rejestr_Zapisz("Ścieżka do folderu zapisu plików XML", "\tmp\jk_eprel_brak")
+        If Directory.Exists("/tmp/jk_eprel_brak") Then Directory.Delete("/tmp/jk_eprel_brak", True)
+        Dim f As Form1 = Nowy_Form1()
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw F")
+        Dim komunikat As String = ""
+        Przy_Dialogu(Of Form_Komunikat)(Sub(okno)
+                                            komunikat = okno.Label_Tekst.Text
+                                            okno.Close()
+                                        End Sub)
+        _Czy_Wersja_Demo = False
+        Try
+            f.Button_Generuj.PerformClick()
+        Finally
+            _Czy_Wersja_Demo = True
+        End Try
+        Assert.Contains("Brak folderu do eksportu XML-a !", komunikat)
+        Assert.False(Directory.Exists("/tmp/jk_eprel_brak"))
+        Assert.True(f.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Logowanie_operatora()
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\JK\Operatorzy\admin", "ParamT_1", " tak")
+        Dim f As Form1 = Nowy_Form1()
+        ' The button is hidden on this form; the test shows it to click it.
+        f.Button_Operator.Visible = True
+        Przy_Dialogu(Of JK_Form_Logowanie)(Sub(okno)
+                                               okno.ComboBox_Operator.Text = "admin"
+                                               okno.Button_OK.PerformClick()
+                                           End Sub)
+        f.Button_Operator.PerformClick()
+        Assert.Equal("admin", f.Button_Operator.Text)
+        Assert.True(f.MainMenuStrip.Items(0).Visible)
+        Assert.True(f.MainMenuStrip.Items(1).Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Sub Blad_SQL_daje_pusty_wynik_i_wpis_w_logu()
+        Dim f As Form1 = Nowy_Form1()
+        Dim log As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "JK_Bledy.log")
+        If File.Exists(log) Then File.Delete(log)
+        Assert.Equal(0, Module_JK_Tabele.Tabela_Select("*", "dbo.Brak_Tabeli", "", "", False, 0).Rows.Count)
+        Assert.Equal(0, Module_JK_Tabele.Tabela_WykonajPolecenie("DELETE FROM dbo.Brak_Tabeli", False, 0))
+        Assert.Equal(2, File.ReadAllLines(log).Length)
         f.Close()
     End Sub
 
