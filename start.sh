@@ -1,7 +1,9 @@
 #!/usr/bin/env bash
-# Starts the MariaDB stand-in, builds JK_EPREL and runs it (under Xvfb where there is no display).
+# Installs what is missing (install.sh: mono-complete, xvfb, mariadb-server), starts the
+# MariaDB stand-in, builds JK_EPREL and runs it (under Xvfb where there is no display).
 set -eu
 cd "$(dirname "$0")"
+bash install.sh
 bash stubs/start-db.sh
 dotnet build src/JKEPREL.vbproj -nologo -v q
 cd src/bin/Debug/net48
