@@ -120,22 +120,10 @@ Public Class Form1Tests
         Dim f As Form1 = Nowy_Form1()
         Dodaj_Zestaw_Z_Modelem(f, "Zestaw G", "\tmp\jk_eprel_zal.pdf")
 
-        Dim komunikat As String = ""
-        Przy_Dialogu(Of Form_Komunikat)(Sub(okno)
-                                            komunikat = okno.Label_Tekst.Text
-                                            okno.Close()
-                                        End Sub)
-        f.Button_Generuj.PerformClick()
-        Assert.Contains("Wersja DEMO nie generuje dokumentów!", komunikat)
+        Assert.Contains("Wersja DEMO nie generuje dokumentów!", Komunikat_Przy(AddressOf f.Button_Generuj.PerformClick))
         Assert.Empty(Directory.GetFileSystemEntries(eksport))
 
-        ' Past the licence check: the test sets the flag itself.
-        _Czy_Wersja_Demo = False
-        Try
-            f.Button_Generuj.PerformClick()
-        Finally
-            _Czy_Wersja_Demo = True
-        End Try
+        Generuj_Poza_Demo(f)
         Dim folder As String = eksport & "/Zestaw G_" & Dzis
         Dim xml As String = File.ReadAllText(folder & "/Zestaw G_" & Dzis & ".xml")
         Assert.Contains("REQUEST_ID=""Zestaw G[" & Dzis & "]""", xml)
@@ -260,18 +248,7 @@ Public Class Form1Tests
         If Directory.Exists("/tmp/jk_eprel_brak") Then Directory.Delete("/tmp/jk_eprel_brak", True)
         Dim f As Form1 = Nowy_Form1()
         Dodaj_Zestaw_Z_Modelem(f, "Zestaw F")
-        Dim komunikat As String = ""
-        Przy_Dialogu(Of Form_Komunikat)(Sub(okno)
-                                            komunikat = okno.Label_Tekst.Text
-                                            okno.Close()
-                                        End Sub)
-        _Czy_Wersja_Demo = False
-        Try
-            f.Button_Generuj.PerformClick()
-        Finally
-            _Czy_Wersja_Demo = True
-        End Try
-        Assert.Contains("Brak folderu do eksportu XML-a !", komunikat)
+        Assert.Contains("Brak folderu do eksportu XML-a !", Komunikat_Przy(Sub() Generuj_Poza_Demo(f)))
         Assert.False(Directory.Exists("/tmp/jk_eprel_brak"))
         Assert.True(f.Enabled)
         f.Close()

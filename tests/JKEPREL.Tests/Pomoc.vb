@@ -25,13 +25,18 @@ Module Pomoc
         Return form
     End Function
 
-    ''' <summary>Adds a set and one model through the form, as a user does.</summary>
-    Sub Dodaj_Zestaw_Z_Modelem(ByVal f As Form1, ByVal nazwa As String, Optional ByVal zalacznik As String = "")
+    ''' <summary>Adds a set through the form and starts a new model of the goods kod in it, not saved yet.</summary>
+    Sub Dodaj_Zestaw_I_Nowy_Model(ByVal f As Form1, ByVal nazwa As String, ByVal kod As String)
         f.Button_Dodaj_Zestaw.PerformClick()
         f.TextBox_Nazwa_Zestawu.Text = nazwa
         f.Button_Zapisz.PerformClick()
         f.Button_Dodaj_Model.PerformClick()
-        f.ComboBox_TwrOPT.Text = "01-006-013-03-20"
+        f.ComboBox_TwrOPT.Text = kod
+    End Sub
+
+    ''' <summary>Adds a set and one model through the form, as a user does.</summary>
+    Sub Dodaj_Zestaw_Z_Modelem(ByVal f As Form1, ByVal nazwa As String, Optional ByVal zalacznik As String = "")
+        Dodaj_Zestaw_I_Nowy_Model(f, nazwa, "01-006-013-03-20")
         f.TextBox_Ref_Znaku_Tow.Text = "REF1"
         f.TextBox_Nazwa_Dostawcy.Text = "Dostawca"
         f.TextBox_Rozp_UE.Text = "EU_2019_2015"
@@ -39,6 +44,27 @@ Module Pomoc
         f.TextBox_Zalacznik_1.Text = zalacznik
         f.Button_Zapisz.PerformClick()
     End Sub
+
+    ''' <summary>Clicks Generuj past the licence check: the test sets the flag itself, and puts it back.</summary>
+    Sub Generuj_Poza_Demo(ByVal f As Form1)
+        _Czy_Wersja_Demo = False
+        Try
+            f.Button_Generuj.PerformClick()
+        Finally
+            _Czy_Wersja_Demo = True
+        End Try
+    End Sub
+
+    ''' <summary>The text of the message (JK_Komunikat) that akcja shows; the message is closed.</summary>
+    Function Komunikat_Przy(ByVal akcja As Action) As String
+        Dim komunikat As String = ""
+        Przy_Dialogu(Of Form_Komunikat)(Sub(okno)
+                                            komunikat = okno.Label_Tekst.Text
+                                            okno.Close()
+                                        End Sub)
+        akcja()
+        Return komunikat
+    End Function
 
     ''' <summary>Runs akcja on the next dialog of type T (that warunek accepts) once it is open; akcja closes it.</summary>
     Sub Przy_Dialogu(Of T As Form)(ByVal akcja As Action(Of T), Optional ByVal warunek As Func(Of Form, Boolean) = Nothing)

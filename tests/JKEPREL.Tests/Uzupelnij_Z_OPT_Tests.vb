@@ -10,11 +10,7 @@ Public Class Uzupelnij_Z_OPT_Tests
 
     Function Nowy_Model(ByVal kod As String) As Form1
         Dim f As Form1 = Nowy_Form1()
-        f.Button_Dodaj_Zestaw.PerformClick()
-        f.TextBox_Nazwa_Zestawu.Text = "Zestaw U"
-        f.Button_Zapisz.PerformClick()
-        f.Button_Dodaj_Model.PerformClick()
-        f.ComboBox_TwrOPT.Text = kod
+        Dodaj_Zestaw_I_Nowy_Model(f, "Zestaw U", kod)
         Return f
     End Function
 
