@@ -601,7 +601,7 @@ Partial Public Class Form1
         Me.ComboBox_Klasa.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
         Me.ComboBox_Klasa.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.ComboBox_Klasa.FormattingEnabled = True
-        Me.ComboBox_Klasa.Items.AddRange(New Object() {"A+++", "A++", "A+", "B", "C", "D", "E"})
+        Me.ComboBox_Klasa.Items.AddRange(New Object() {"A+++", "A++", "A+", "A", "B", "C", "D", "E"})
         Me.ComboBox_Klasa.Location = New System.Drawing.Point(195, 283)
         Me.ComboBox_Klasa.Name = "ComboBox_Klasa"
         Me.ComboBox_Klasa.Size = New System.Drawing.Size(299, 21)

@@ -70,6 +70,7 @@ Partial Public Class Form1
             Dim sr As New StreamReader(JK_LastChar(My.Application.Info.DirectoryPath, "\") & "sql.txt")
             Dim sql As String = ""
             sql = sr.ReadToEnd
+            sr.Close()
             Tabela_WykonajPolecenie(sql, False, 0)
         End If
     End Sub

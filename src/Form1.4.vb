@@ -24,7 +24,7 @@ Partial Public Class Form1
             ' their WHERE clause.
             ID_Zmiany = Tabela_Insert("dbo.JK_EPREL_ZES", "JK_EPREL_ZES_Anulowany, JK_EPREL_ZES_Nazwa, JK_EPREL_ZES_Data_Generowania, JK_EPREL_ZES_Status", Zapytanie, "JK_EPREL_ZES_ID", "JK_EPREL_ZES_ID", False, 0)
 
-            Dim Node_Zestaw As TreeNode = TreeView1.Nodes(0).Nodes.Add(TextBox_Nazwa_Zestawu.Text.Trim & "[" & Label_Status_Zestawu.Text & "]" & "[" & Format(DateTimePicker_Data_Generowania.Value, "yyyy-MM-dd") & "]")
+            Dim Node_Zestaw As TreeNode = TreeView1.Nodes(0).Nodes.Add(TextBox_Nazwa_Zestawu.Text.Trim & "[" & Label_Status_Zestawu.Text & "]" & "[" & Format(DateTimePicker_Data_Generowania.Value, "yyyy-MM-dd") & "]" & IIf(CheckBox_Anulowany.Checked, "[Anulowany]", ""))
             ' Count already includes the node just added, so the first set is named Node_0_1.
             ' Model and leaf nodes append suffixes to this name, and the update branch looks them
             ' up by those names.

@@ -24,7 +24,6 @@ Partial Public Class Form1
         For Each row_zes As DataRow In tabela.Rows
             Dim Wezel_Zestaw As TreeNode
             ' The text format Name[Status][yyyy-MM-dd][Anulowany] is parsed again when generating.
-            ' A name containing "[" would cut the request ID short.
             Wezel_Zestaw = TreeView1.Nodes(0).Nodes.Add(row_zes("JK_EPREL_ZES_Nazwa") & "[" & row_zes("JK_EPREL_ZES_Status") & "][" & Format(row_zes("JK_EPREL_ZES_Data_Generowania"), "yyyy-MM-dd") & "]" & IIf(row_zes("JK_EPREL_ZES_Anulowany"), "[Anulowany]", ""))
             Wezel_Zestaw.Name = "Node_0_" & TreeView1.Nodes(0).Nodes.Count
             ' Tag(1) holds the set ID used in the status UPDATE.
@@ -145,50 +144,54 @@ Partial Public Class Form1
         End If
 
         Me.Enabled = False
+        Try
 
-        ' Positional parameters for JK_XML_Model, in the order 1119, 1120, 1155, 2221. Each query
-        ' must return at least one row.
-        Dim tablica_Parametry As New ArrayList
+            ' Positional parameters for JK_XML_Model, in the order 1119, 1120, 1155, 2221. Each query
+            ' must return at least one row.
+            Dim tablica_Parametry As New ArrayList
 
-        tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 1119)", False, 0).rows(0).item(0))
-        tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 1120)", False, 0).rows(0).item(0))
-        tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 1155)", False, 0).rows(0).item(0))
-        tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 2221)", False, 0).rows(0).item(0))
+            tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 1119)", False, 0).rows(0).item(0))
+            tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 1120)", False, 0).rows(0).item(0))
+            tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 1155)", False, 0).rows(0).item(0))
+            tablica_Parametry.Add(Tabela_WykonajPolecenie_ExecuteReader("SELECT Fir_Wartosc FROM CDN.Firma WHERE (Fir_Numer = 2221)", False, 0).rows(0).item(0))
 
-        Form_Status_Dodaj_Opis("Rozpoczynam generowanie zestawów danych...", False)
-
-
-        For Each Wezel_Zestaw As TreeNode In TreeView1.Nodes(0).Nodes
-            ' Generation is decided from the node text, not the database, so the "[Status]" and
-            ' "[Anulowany]" parts written into the set node's text must stay in that form.
-            If InStr(Wezel_Zestaw.Text, "[Do wysłania]") <> 0 And InStr(Wezel_Zestaw.Text, "[Anulowany]") = 0 Then
-                ' The ID is the text before the first "[" plus everything from the second "[" on.
-                ' For example, "Zestaw A[Do wysłania][yyyy-MM-dd]" gives "Zestaw A[yyyy-MM-dd]".
-                Form_Status_Dodaj_Opis("Generuję zestaw: " & Mid(Wezel_Zestaw.Text, 1, InStr(Wezel_Zestaw.Text, "[") - 1).Trim & Mid(Wezel_Zestaw.Text, InStr(Wezel_Zestaw.Text, "][") + 1).Trim, False)
-
-                Dim text As String = "<?xml version=""1.0"" encoding=""utf-8"" standalone=""yes""?>" & vbNewLine
-                text = text & "<ns3:ProductModelRegistrationRequest xmlns:ns2=""http://eprel.ener.ec.europa.eu/productModel/productCore/v2"" xmlns:ns3=""http://eprel.ener.ec.europa.eu/services/productModelService/modelRegistrationService/v2"" REQUEST_ID=""" & Mid(Wezel_Zestaw.Text, 1, InStr(Wezel_Zestaw.Text, "[") - 1).Trim & Mid(Wezel_Zestaw.Text, InStr(Wezel_Zestaw.Text, "][") + 1).Trim & """>" & vbNewLine
-
-                ' Every child of a set node is a model node, as built by Odczytaj_Dane.
-                For Each Wezel_Model As TreeNode In Wezel_Zestaw.Nodes
-                    text += JK_XML_Model(Wezel_Model, tablica_Parametry)
-                Next
-
-                text += "</ns3:ProductModelRegistrationRequest>" & vbNewLine
-
-                ' The file is saved before the status changes, so a set is marked sent only after
-                ' its XML is written.
-                Zapis_Pliku_XML(text)
-
-                Tabela_WykonajPolecenie("UPDATE dbo.JK_EPREL_ZES set JK_EPREL_ZES_Status = 'Wysłany' where JK_EPREL_ZES_ID = " & Wezel_Zestaw.Tag(1), False, 0)
-            End If
-
-        Next
+            Form_Status_Dodaj_Opis("Rozpoczynam generowanie zestawów danych...", False)
 
 
-        ' Reload so that sets now marked 'Wysłany' show their new status.
-        Odczytaj_Dane()
-        Me.Enabled = True
+            For Each Wezel_Zestaw As TreeNode In TreeView1.Nodes(0).Nodes
+                ' Generation is decided from the node text, not the database, so the "[Status]" and
+                ' "[Anulowany]" parts written into the set node's text must stay in that form.
+                If InStr(Wezel_Zestaw.Text, "[Do wysłania]") <> 0 And InStr(Wezel_Zestaw.Text, "[Anulowany]") = 0 Then
+                    ' The ID is the name, the text before the status's "[", plus the "[yyyy-MM-dd]" after
+                    ' it, both found from the end so that a "[" in the name stays in it. For example,
+                    ' "Zestaw A[Do wysłania][yyyy-MM-dd]" gives "Zestaw A[yyyy-MM-dd]".
+                    Form_Status_Dodaj_Opis("Generuję zestaw: " & Mid(Wezel_Zestaw.Text, 1, InStrRev(Wezel_Zestaw.Text, "[", InStrRev(Wezel_Zestaw.Text, "][")) - 1).Trim & Mid(Wezel_Zestaw.Text, InStrRev(Wezel_Zestaw.Text, "][") + 1).Trim, False)
+
+                    Dim text As String = "<?xml version=""1.0"" encoding=""utf-8"" standalone=""yes""?>" & vbNewLine
+                    text = text & "<ns3:ProductModelRegistrationRequest xmlns:ns2=""http://eprel.ener.ec.europa.eu/productModel/productCore/v2"" xmlns:ns3=""http://eprel.ener.ec.europa.eu/services/productModelService/modelRegistrationService/v2"" REQUEST_ID=""" & System.Security.SecurityElement.Escape(Mid(Wezel_Zestaw.Text, 1, InStrRev(Wezel_Zestaw.Text, "[", InStrRev(Wezel_Zestaw.Text, "][")) - 1).Trim & Mid(Wezel_Zestaw.Text, InStrRev(Wezel_Zestaw.Text, "][") + 1).Trim) & """>" & vbNewLine
+
+                    ' Every child of a set node is a model node, as built by Odczytaj_Dane.
+                    For Each Wezel_Model As TreeNode In Wezel_Zestaw.Nodes
+                        text += JK_XML_Model(Wezel_Model, tablica_Parametry)
+                    Next
+
+                    text += "</ns3:ProductModelRegistrationRequest>" & vbNewLine
+
+                    ' The file is saved before the status changes, so a set is marked sent only after
+                    ' its XML is written.
+                    Zapis_Pliku_XML(text)
+
+                    Tabela_WykonajPolecenie("UPDATE dbo.JK_EPREL_ZES set JK_EPREL_ZES_Status = 'Wysłany' where JK_EPREL_ZES_ID = " & Wezel_Zestaw.Tag(1), False, 0)
+                End If
+
+            Next
+
+
+            ' Reload so that sets now marked 'Wysłany' show their new status.
+            Odczytaj_Dane()
+        Finally
+            Me.Enabled = True
+        End Try
 
     End Sub
 

@@ -9,9 +9,13 @@ Partial Public Class Form1
     ''' and enables its fields. Button_Odblokuj.Tag keeps the set's id for the unlock.
     ''' </summary>
     Private Sub JK_XML_Zestaw_Wczytaj_Dane(ByVal _node As TreeNode)
-        TextBox_Nazwa_Zestawu.Text = Mid(_node.Text, 1, InStr(_node.Text, "[") - 1).Trim
-        Label_Status_Zestawu.Text = Oddaj_Wartosc(_node, "", 1)
-        DateTimePicker_Data_Generowania.Value = CDate(Oddaj_Wartosc(_node, "", 2))
+        ' Status and date are found from the end, so that a "[" in the name stays in it.
+        Dim tekst As String = _node.Text.Replace("[Anulowany]", "")
+        Dim data As Integer = InStrRev(tekst, "][")
+        Dim status As Integer = InStrRev(tekst, "[", data)
+        TextBox_Nazwa_Zestawu.Text = Mid(tekst, 1, status - 1).Trim
+        Label_Status_Zestawu.Text = Mid(tekst, status + 1, data - status - 1)
+        DateTimePicker_Data_Generowania.Value = CDate(Mid(tekst, data + 2, 10))
         CheckBox_Anulowany.Checked = InStr(_node.Text, "[Anulowany]") <> 0
         Button_Odblokuj.Tag = _node.Tag(1)
 

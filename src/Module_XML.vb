@@ -1,4 +1,5 @@
 Imports JK_Bibliotekax_4
+Imports System.Security
 
 Module Module_XML
 
@@ -77,11 +78,11 @@ Module Module_XML
                 _AKCJA = "PREREGISTER_PRODUCT_MODEL"
         End Select
 
-        pom__ &= "<productOperation OPERATION_ID=""Model ID " & _node.Tag(1) & """ OPERATION_TYPE=""" & _AKCJA & """>" & vbCrLf
+        pom__ &= "<productOperation OPERATION_ID=""Model ID " & _node.Tag(1) & """ OPERATION_TYPE=""" & SecurityElement.Escape(_AKCJA) & """>" & vbCrLf
         pom__ &= "    <MODEL_VERSION>" & vbCrLf
-        pom__ &= "      <MODEL_IDENTIFIER>" & Oddaj_Wartosc(_node, "") & "</MODEL_IDENTIFIER>" & vbCrLf
-        pom__ &= "      <SUPPLIER_NAME_OR_TRADEMARK>" & Oddaj_Wartosc(_node, "_1_8") & "</SUPPLIER_NAME_OR_TRADEMARK>" & vbCrLf
-        pom__ &= "      <DELEGATED_ACT>" & Oddaj_Wartosc(_node, "_1_2") & "</DELEGATED_ACT>" & vbCrLf
+        pom__ &= "      <MODEL_IDENTIFIER>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "")) & "</MODEL_IDENTIFIER>" & vbCrLf
+        pom__ &= "      <SUPPLIER_NAME_OR_TRADEMARK>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_8")) & "</SUPPLIER_NAME_OR_TRADEMARK>" & vbCrLf
+        pom__ &= "      <DELEGATED_ACT>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_2")) & "</DELEGATED_ACT>" & vbCrLf
 
         pom__ &= "      <ENERGY_LABEL xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:ns6=""http://eprel.ener.ec.europa.eu/commonTypes/EnergyLabelTypes/v2"" xsi:type=""ns6:GeneratedEnergyLabel"">" & vbCrLf
 
@@ -100,12 +101,12 @@ Module Module_XML
 
         pom__ &= "      <CONTACT_DETAILS xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xsi:type=""ns2:ModelSpecificContactDetails"">" & vbCrLf
         ' The list must hold at least four items in this order: name, address, phone and e-mail.
-        pom__ &= "        <CONTACT_NAME>" & _DaneKontaktowe.Item(0) & "</CONTACT_NAME>" & vbCrLf
+        pom__ &= "        <CONTACT_NAME>" & SecurityElement.Escape(_DaneKontaktowe.Item(0) & "") & "</CONTACT_NAME>" & vbCrLf
         pom__ &= "        <ADDRESS xmlns:ns5=""http://eprel.ener.ec.europa.eu/commonTypes/baseTypes/v1"" xsi:type=""ns5:SingleFieldAddress"">" & vbCrLf
-        pom__ &= "          <ADDRESS>" & _DaneKontaktowe.Item(1) & "</ADDRESS>" & vbCrLf
+        pom__ &= "          <ADDRESS>" & SecurityElement.Escape(_DaneKontaktowe.Item(1) & "") & "</ADDRESS>" & vbCrLf
         pom__ &= "        </ADDRESS>" & vbCrLf
-        pom__ &= "        <PHONE_NUMBER>" & _DaneKontaktowe.Item(2) & "</PHONE_NUMBER>" & vbCrLf
-        pom__ &= "        <EMAIL_ADDRESS>" & _DaneKontaktowe.Item(3) & "</EMAIL_ADDRESS>" & vbCrLf
+        pom__ &= "        <PHONE_NUMBER>" & SecurityElement.Escape(_DaneKontaktowe.Item(2) & "") & "</PHONE_NUMBER>" & vbCrLf
+        pom__ &= "        <EMAIL_ADDRESS>" & SecurityElement.Escape(_DaneKontaktowe.Item(3) & "") & "</EMAIL_ADDRESS>" & vbCrLf
         pom__ &= "      </CONTACT_DETAILS>" & vbCrLf
 
         pom__ &= "      <PRODUCT_GROUP_DETAIL xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:ns5=""http://eprel.ener.ec.europa.eu/productModel/productGroups/lamp/v2"" xsi:type=""ns5:Lamp"">" & vbCrLf
@@ -120,7 +121,7 @@ Module Module_XML
                 pom_ENERGY_CLASS = "A\+"
         End Select
 
-        pom__ &= "        <ENERGY_CLASS>" & Oddaj_Wartosc(_node, "_1_10") & "</ENERGY_CLASS>" & vbCrLf
+        pom__ &= "        <ENERGY_CLASS>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_10")) & "</ENERGY_CLASS>" & vbCrLf
         ' CDbl reads with the current culture, so a dot is turned into a comma first. Where comma
         ' is the decimal separator, "12.5" becomes 12.5 and rounds away from zero to 13.
         pom__ &= "        <WEIGHTED_ENERGY_CONS>" & JK_MAX(Math.Round(CDbl(Oddaj_Wartosc(_node, "_1_9").ToString.Replace(".", ",")), 0, MidpointRounding.AwayFromZero), 1) & "</WEIGHTED_ENERGY_CONS>" & vbCrLf
@@ -153,16 +154,17 @@ Module Module_XML
             Return ""
         End If
 
-        ' The supplier folder is named from the parent's text before the first "[", then "_", then
-        ' its second bracketed value. For example, "Acme [x] [PL1]" gives "Acme_PL1". If the
-        ' parent's text has no "[", Mid gets length -1 and throws.
-        If Not System.IO.Directory.Exists(_path_XML & Mid(_Node.Parent.Text, 1, InStr(_Node.Parent.Text, "[") - 1).Trim &
-                                 "_" & Oddaj_Wartosc(_Node.Parent, "", 2)) Then
-            System.IO.Directory.CreateDirectory(_path_XML & Mid(_Node.Parent.Text, 1, InStr(_Node.Parent.Text, "[") - 1).Trim &
-                                             "_" & Oddaj_Wartosc(_Node.Parent, "", 2))
+        ' The supplier folder is named from the parent set's text Name[Status][yyyy-MM-dd]: the
+        ' name before the status's "[", then "_", then the date, both found from the end so that a
+        ' "[" in the name stays in it. For example, "Acme [x][Do wysłania][2024-03-05]" gives
+        ' "Acme [x]_2024-03-05". If the parent's text has no "][", InStrRev throws.
+        If Not System.IO.Directory.Exists(_path_XML & Mid(_Node.Parent.Text, 1, InStrRev(_Node.Parent.Text, "[", InStrRev(_Node.Parent.Text, "][")) - 1).Trim &
+                                 "_" & Mid(_Node.Parent.Text, InStrRev(_Node.Parent.Text, "][") + 2, 10)) Then
+            System.IO.Directory.CreateDirectory(_path_XML & Mid(_Node.Parent.Text, 1, InStrRev(_Node.Parent.Text, "[", InStrRev(_Node.Parent.Text, "][")) - 1).Trim &
+                                             "_" & Mid(_Node.Parent.Text, InStrRev(_Node.Parent.Text, "][") + 2, 10))
         End If
-        _path_XML = JK_LastChar(_path_XML & Mid(_Node.Parent.Text, 1, InStr(_Node.Parent.Text, "[") - 1).Trim &
-                                 "_" & Oddaj_Wartosc(_Node.Parent, "", 2), "\")
+        _path_XML = JK_LastChar(_path_XML & Mid(_Node.Parent.Text, 1, InStrRev(_Node.Parent.Text, "[", InStrRev(_Node.Parent.Text, "][")) - 1).Trim &
+                                 "_" & Mid(_Node.Parent.Text, InStrRev(_Node.Parent.Text, "][") + 2, 10), "\")
         ' Slashes and ">" become "_" and "*" is dropped in this copy only; _path_XML keeps them.
         _path_XML0 = _path_XML.Replace("/", "_").Replace("*", "").Replace(">", "_")
 
@@ -192,10 +194,10 @@ Module Module_XML
                     pom_ &= "        <DOCUMENT>" & vbCrLf
                     ' The file name after the last "\" is both the description and the name of the
                     ' copy. Two slots with the same file name end up sharing one copied file.
-                    pom_ &= "          <ns2:DESCRIPTION>" & Mid(pom__, InStrRev(pom__, "\") + 1) & "</ns2:DESCRIPTION>" & vbCrLf
+                    pom_ &= "          <ns2:DESCRIPTION>" & SecurityElement.Escape(Mid(pom__, InStrRev(pom__, "\") + 1)) & "</ns2:DESCRIPTION>" & vbCrLf
                     pom_ &= "          <LANGUAGE>PL</LANGUAGE>" & vbCrLf
                     pom_ &= "          <TECHNICAL_PART>CALCULATIONS</TECHNICAL_PART>" & vbCrLf
-                    pom_ &= "          <FILE_PATH>/" & (_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/") & "</FILE_PATH>" & vbCrLf
+                    pom_ &= "          <FILE_PATH>/" & SecurityElement.Escape((_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/")) & "</FILE_PATH>" & vbCrLf
                     pom_ &= "        </DOCUMENT>" & vbCrLf
 
                     Try
@@ -216,10 +218,10 @@ Module Module_XML
                 Try
                     pom_ = ""
                     pom_ &= "        <DOCUMENT>" & vbCrLf
-                    pom_ &= "          <ns2:DESCRIPTION>" & Mid(pom__, InStrRev(pom__, "\") + 1) & "</ns2:DESCRIPTION>" & vbCrLf
+                    pom_ &= "          <ns2:DESCRIPTION>" & SecurityElement.Escape(Mid(pom__, InStrRev(pom__, "\") + 1)) & "</ns2:DESCRIPTION>" & vbCrLf
                     pom_ &= "          <LANGUAGE>PL</LANGUAGE>" & vbCrLf
                     pom_ &= "          <TECHNICAL_PART>GENERAL_DESCRIPTION</TECHNICAL_PART>" & vbCrLf
-                    pom_ &= "          <FILE_PATH>/" & (_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/") & "</FILE_PATH>" & vbCrLf
+                    pom_ &= "          <FILE_PATH>/" & SecurityElement.Escape((_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/")) & "</FILE_PATH>" & vbCrLf
                     pom_ &= "        </DOCUMENT>" & vbCrLf
                     Try
                         System.IO.File.Copy(pom__, _path_XML & Mid(pom__, InStrRev(pom__, "\") + 1), True)
@@ -237,10 +239,10 @@ Module Module_XML
                 Try
                     pom_ = ""
                     pom_ &= "        <DOCUMENT>" & vbCrLf
-                    pom_ &= "          <ns2:DESCRIPTION>" & Mid(pom__, InStrRev(pom__, "\") + 1) & "</ns2:DESCRIPTION>" & vbCrLf
+                    pom_ &= "          <ns2:DESCRIPTION>" & SecurityElement.Escape(Mid(pom__, InStrRev(pom__, "\") + 1)) & "</ns2:DESCRIPTION>" & vbCrLf
                     pom_ &= "          <LANGUAGE>PL</LANGUAGE>" & vbCrLf
                     pom_ &= "          <TECHNICAL_PART>MESURED_TECHNICAL_PARAMETERS</TECHNICAL_PART>" & vbCrLf
-                    pom_ &= "          <FILE_PATH>/" & (_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/") & "</FILE_PATH>" & vbCrLf
+                    pom_ &= "          <FILE_PATH>/" & SecurityElement.Escape((_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/")) & "</FILE_PATH>" & vbCrLf
                     pom_ &= "        </DOCUMENT>" & vbCrLf
                     Try
                         System.IO.File.Copy(pom__, _path_XML & Mid(pom__, InStrRev(pom__, "\") + 1), True)
@@ -258,10 +260,10 @@ Module Module_XML
                 Try
                     pom_ = ""
                     pom_ &= "        <DOCUMENT>" & vbCrLf
-                    pom_ &= "          <ns2:DESCRIPTION>" & Mid(pom__, InStrRev(pom__, "\") + 1) & "</ns2:DESCRIPTION>" & vbCrLf
+                    pom_ &= "          <ns2:DESCRIPTION>" & SecurityElement.Escape(Mid(pom__, InStrRev(pom__, "\") + 1)) & "</ns2:DESCRIPTION>" & vbCrLf
                     pom_ &= "          <LANGUAGE>PL</LANGUAGE>" & vbCrLf
                     pom_ &= "          <TECHNICAL_PART>REFERENCES_TO_HARMONISED_STANDARDS</TECHNICAL_PART>" & vbCrLf
-                    pom_ &= "          <FILE_PATH>/" & (_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/") & "</FILE_PATH>" & vbCrLf
+                    pom_ &= "          <FILE_PATH>/" & SecurityElement.Escape((_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/")) & "</FILE_PATH>" & vbCrLf
                     pom_ &= "        </DOCUMENT>" & vbCrLf
                     Try
                         System.IO.File.Copy(pom__, _path_XML & Mid(pom__, InStrRev(pom__, "\") + 1), True)
@@ -279,10 +281,10 @@ Module Module_XML
                 Try
                     pom_ = ""
                     pom_ &= "        <DOCUMENT>" & vbCrLf
-                    pom_ &= "          <ns2:DESCRIPTION>" & Mid(pom__, InStrRev(pom__, "\") + 1) & "</ns2:DESCRIPTION>" & vbCrLf
+                    pom_ &= "          <ns2:DESCRIPTION>" & SecurityElement.Escape(Mid(pom__, InStrRev(pom__, "\") + 1)) & "</ns2:DESCRIPTION>" & vbCrLf
                     pom_ &= "          <LANGUAGE>PL</LANGUAGE>" & vbCrLf
                     pom_ &= "          <TECHNICAL_PART>SPECIFIC_PRECAUTIONS</TECHNICAL_PART>" & vbCrLf
-                    pom_ &= "          <FILE_PATH>/" & (_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/") & "</FILE_PATH>" & vbCrLf
+                    pom_ &= "          <FILE_PATH>/" & SecurityElement.Escape((_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/")) & "</FILE_PATH>" & vbCrLf
                     pom_ &= "        </DOCUMENT>" & vbCrLf
                     Try
                         System.IO.File.Copy(pom__, _path_XML & Mid(pom__, InStrRev(pom__, "\") + 1), True)
@@ -300,10 +302,10 @@ Module Module_XML
                 Try
                     pom_ = ""
                     pom_ &= "        <DOCUMENT>" & vbCrLf
-                    pom_ &= "          <ns2:DESCRIPTION>" & Mid(pom__, InStrRev(pom__, "\") + 1) & "</ns2:DESCRIPTION>" & vbCrLf
+                    pom_ &= "          <ns2:DESCRIPTION>" & SecurityElement.Escape(Mid(pom__, InStrRev(pom__, "\") + 1)) & "</ns2:DESCRIPTION>" & vbCrLf
                     pom_ &= "          <LANGUAGE>PL</LANGUAGE>" & vbCrLf
                     pom_ &= "          <TECHNICAL_PART>TESTING_CONDITIONS</TECHNICAL_PART>" & vbCrLf
-                    pom_ &= "          <FILE_PATH>/" & (_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/") & "</FILE_PATH>" & vbCrLf
+                    pom_ &= "          <FILE_PATH>/" & SecurityElement.Escape((_path_XML_Dokumenty & Mid(pom__, InStrRev(pom__, "\") + 1)).Replace("\", "/")) & "</FILE_PATH>" & vbCrLf
                     pom_ &= "        </DOCUMENT>" & vbCrLf
                     Try
                         System.IO.File.Copy(pom__, _path_XML & Mid(pom__, InStrRev(pom__, "\") + 1), True)

@@ -141,6 +141,15 @@ Public Class Form1Tests
         Assert.Equal("Wysłany", Sql("SELECT JK_EPREL_ZES_Status FROM dbo.JK_EPREL_ZES"))
         ' Sent sets leave the tree, which shows only sets to send.
         Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
+
+        ' An ampersand in the set's name and the supplier's is escaped, so the XML stays well-formed.
+        Dodaj_Zestaw_Z_Modelem(f, "Zestaw A&B")
+        f.TextBox_Nazwa_Dostawcy.Text = "Dostawca & Syn"
+        f.Button_Zapisz.PerformClick()
+        Generuj_Poza_Demo(f)
+        Dim dokument As XDocument = XDocument.Load(eksport & "/Zestaw A&B_" & Dzis & "/Zestaw A&B_" & Dzis & ".xml")
+        Assert.Equal("Zestaw A&B[" & Dzis & "]", dokument.Root.Attribute("REQUEST_ID").Value)
+        Assert.Equal("Dostawca & Syn", dokument.Descendants("SUPPLIER_NAME_OR_TRADEMARK").Single().Value)
         f.Close()
     End Sub
 
