@@ -170,7 +170,9 @@ Partial Public Class Form1
                     Dim text As String = "<?xml version=""1.0"" encoding=""utf-8"" standalone=""yes""?>" & vbNewLine
                     text = text & "<ns3:ProductModelRegistrationRequest xmlns:ns2=""http://eprel.ener.ec.europa.eu/productModel/productCore/v2"" xmlns:ns3=""http://eprel.ener.ec.europa.eu/services/productModelService/modelRegistrationService/v2"" REQUEST_ID=""" & System.Security.SecurityElement.Escape(Mid(Wezel_Zestaw.Text, 1, InStrRev(Wezel_Zestaw.Text, "[", InStrRev(Wezel_Zestaw.Text, "][")) - 1).Trim & Mid(Wezel_Zestaw.Text, InStrRev(Wezel_Zestaw.Text, "][") + 1).Trim) & """>" & vbNewLine
 
-                    ' Every child of a set node is a model node, as built by Odczytaj_Dane.
+                    ' Every child of a set node is a model node, as built by Odczytaj_Dane. Their
+                    ' JK_XML_Dokumenty sets the set's folder; a set without models has none.
+                    _path_XML0 = ""
                     For Each Wezel_Model As TreeNode In Wezel_Zestaw.Nodes
                         text += JK_XML_Model(Wezel_Model, tablica_Parametry)
                     Next
@@ -179,9 +181,9 @@ Partial Public Class Form1
 
                     ' The file is saved before the status changes, so a set is marked sent only after
                     ' its XML is written.
-                    Zapis_Pliku_XML(text)
-
-                    Tabela_WykonajPolecenie("UPDATE dbo.JK_EPREL_ZES set JK_EPREL_ZES_Status = 'Wysłany' where JK_EPREL_ZES_ID = " & Wezel_Zestaw.Tag(1), False, 0)
+                    If Zapis_Pliku_XML(text) Then
+                        Tabela_WykonajPolecenie("UPDATE dbo.JK_EPREL_ZES set JK_EPREL_ZES_Status = 'Wysłany' where JK_EPREL_ZES_ID = " & Wezel_Zestaw.Tag(1), False, 0)
+                    End If
                 End If
 
             Next

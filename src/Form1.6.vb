@@ -64,11 +64,12 @@ Partial Public Class Form1
     ''' <summary>
     ''' Writes the set's XML into its export folder (_path_XML0, left by JK_XML_Dokumenty) and
     ''' packs the folder, the XML with the model folders and their attachments, into one zip
-    ''' beside it, the form in which the register takes a set with its documentation. Without the
-    ''' export folder JK_XML_Dokumenty has already told the user, and nothing is written.
+    ''' beside it, the form in which the register takes a set with its documentation. Returns
+    ''' False, having written nothing, when the set has no folder: without the export folder
+    ''' (JK_XML_Dokumenty has already told the user) or without models.
     ''' </summary>
-    Private Sub Zapis_Pliku_XML(ByVal _XML As String)
-        If Not System.IO.Directory.Exists(_path_XML0) Then Exit Sub
+    Private Function Zapis_Pliku_XML(ByVal _XML As String) As Boolean
+        If Not System.IO.Directory.Exists(_path_XML0) Then Return False
         Dim folder As String = Mid(_path_XML0, 1, Len(_path_XML0) - 1)
         System.IO.File.WriteAllText(_path_XML0 & Mid(folder, InStrRev(folder, "\") + 1) & ".xml", _XML, System.Text.Encoding.UTF8)
         Using zip As New ZipFile(System.Text.Encoding.UTF8)
@@ -76,7 +77,8 @@ Partial Public Class Form1
             zip.Save(folder & ".zip")
         End Using
         Form_Status_Dodaj_Opis("Zapisano: " & folder & ".zip", False)
-    End Sub
+        Return True
+    End Function
 
     Private Sub CheckBox_Generuj_Label_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Generuj_Label.CheckedChanged
         CheckBox_Generuj_Label.Text = IIf(CheckBox_Generuj_Label.Checked, "Tak", "Nie")

@@ -143,10 +143,15 @@ Public Class Form1Tests
         Assert.Equal(0, f.TreeView1.Nodes(0).Nodes.Count)
 
         ' An ampersand in the set's name and the supplier's is escaped, so the XML stays well-formed.
+        ' A set without models after it writes nothing, so it stays to send.
         Dodaj_Zestaw_Z_Modelem(f, "Zestaw A&B")
         f.TextBox_Nazwa_Dostawcy.Text = "Dostawca & Syn"
         f.Button_Zapisz.PerformClick()
+        f.Button_Dodaj_Zestaw.PerformClick()
+        f.TextBox_Nazwa_Zestawu.Text = "Zestaw pusty"
+        f.Button_Zapisz.PerformClick()
         Generuj_Poza_Demo(f)
+        Assert.Equal("Do wysłania", Sql("SELECT JK_EPREL_ZES_Status FROM dbo.JK_EPREL_ZES WHERE JK_EPREL_ZES_Nazwa = 'Zestaw pusty'"))
         Dim dokument As XDocument = XDocument.Load(eksport & "/Zestaw A&B_" & Dzis & "/Zestaw A&B_" & Dzis & ".xml")
         Assert.Equal("Zestaw A&B[" & Dzis & "]", dokument.Root.Attribute("REQUEST_ID").Value)
         Assert.Equal("Dostawca & Syn", dokument.Descendants("SUPPLIER_NAME_OR_TRADEMARK").Single().Value)
@@ -259,6 +264,7 @@ Public Class Form1Tests
         Dodaj_Zestaw_Z_Modelem(f, "Zestaw F")
         Assert.Contains("Brak folderu do eksportu XML-a !", Komunikat_Przy(Sub() Generuj_Poza_Demo(f)))
         Assert.False(Directory.Exists("/tmp/jk_eprel_brak"))
+        Assert.Equal("Do wysłania", Sql("SELECT JK_EPREL_ZES_Status FROM dbo.JK_EPREL_ZES"))
         Assert.True(f.Enabled)
         f.Close()
     End Sub
