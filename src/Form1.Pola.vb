@@ -1,4 +1,3 @@
-Imports Ionic.Zip
 Imports JK_Bibliotekax_4
 
 Partial Public Class Form1
@@ -60,25 +59,6 @@ Partial Public Class Form1
 
         GroupBox_Model.Enabled = True
     End Sub
-
-    ''' <summary>
-    ''' Writes the set's XML into its export folder (_path_XML0, left by JK_XML_Dokumenty) and
-    ''' packs the folder, the XML with the model folders and their attachments, into one zip
-    ''' beside it, the form in which the register takes a set with its documentation. Returns
-    ''' False, having written nothing, when the set has no folder: without the export folder
-    ''' (JK_XML_Dokumenty has already told the user) or without models.
-    ''' </summary>
-    Private Function Zapis_Pliku_XML(ByVal _XML As String) As Boolean
-        If Not System.IO.Directory.Exists(_path_XML0) Then Return False
-        Dim folder As String = Mid(_path_XML0, 1, Len(_path_XML0) - 1)
-        System.IO.File.WriteAllText(_path_XML0 & Mid(folder, InStrRev(folder, "\") + 1) & ".xml", _XML, System.Text.Encoding.UTF8)
-        Using zip As New ZipFile(System.Text.Encoding.UTF8)
-            zip.AddDirectory(folder)
-            zip.Save(folder & ".zip")
-        End Using
-        Form_Status_Dodaj_Opis("Zapisano: " & folder & ".zip", False)
-        Return True
-    End Function
 
     Private Sub CheckBox_Generuj_Label_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Generuj_Label.CheckedChanged
         CheckBox_Generuj_Label.Text = IIf(CheckBox_Generuj_Label.Checked, "Tak", "Nie")

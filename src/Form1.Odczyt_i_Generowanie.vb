@@ -1,6 +1,7 @@
 Imports System.Xml
 Imports System.Text
 Imports JK_Bibliotekax_4
+Imports Ionic.Zip
 
 
 Partial Public Class Form1
@@ -196,6 +197,25 @@ Partial Public Class Form1
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' Writes the set's XML into its export folder (_path_XML0, left by JK_XML_Dokumenty) and
+    ''' packs the folder, the XML with the model folders and their attachments, into one zip
+    ''' beside it, the form in which the register takes a set with its documentation. Returns
+    ''' False, having written nothing, when the set has no folder: without the export folder
+    ''' (JK_XML_Dokumenty has already told the user) or without models.
+    ''' </summary>
+    Private Function Zapis_Pliku_XML(ByVal _XML As String) As Boolean
+        If Not System.IO.Directory.Exists(_path_XML0) Then Return False
+        Dim folder As String = Mid(_path_XML0, 1, Len(_path_XML0) - 1)
+        System.IO.File.WriteAllText(_path_XML0 & Mid(folder, InStrRev(folder, "\") + 1) & ".xml", _XML, System.Text.Encoding.UTF8)
+        Using zip As New ZipFile(System.Text.Encoding.UTF8)
+            zip.AddDirectory(folder)
+            zip.Save(folder & ".zip")
+        End Using
+        Form_Status_Dodaj_Opis("Zapisano: " & folder & ".zip", False)
+        Return True
+    End Function
 
     Private Sub CheckBox_Anulowane_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox_Anulowane.CheckedChanged, CheckBox_DoWyslania.CheckedChanged
         ' No reload while _load is True.
