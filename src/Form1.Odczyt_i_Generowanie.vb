@@ -15,13 +15,13 @@ Partial Public Class Form1
         TreeView1.Visible = False
         TreeView1.Nodes(0).Nodes.Clear()
         ' With "to send" unchecked, no status condition is applied.
-        Dim chk_Do_wyslania As String = IIf(CheckBox_DoWyslania.Checked, "JK_EPREL_ZES_Status = 'Do wysłania'", "")
+        Dim warunek As String = IIf(CheckBox_DoWyslania.Checked, "JK_EPREL_ZES_Status = 'Do wysłania'", "")
 
         ' Cancelled sets are filtered out unless CheckBox_Anulowane is checked. With both boxes
         ' giving no condition, every set is loaded.
-        If CheckBox_Anulowane.Checked = False Then chk_Do_wyslania = JK_Czy_Puste(chk_Do_wyslania, " and ", True) & "JK_EPREL_ZES_Anulowany = 0"
+        If CheckBox_Anulowane.Checked = False Then warunek = JK_Czy_Puste(warunek, " and ", True) & "JK_EPREL_ZES_Anulowany = 0"
 
-        Dim tabela As DataTable = Tabela_Select("*", "JK_EPREL_ZES", chk_Do_wyslania, "", False, 0)
+        Dim tabela As DataTable = Tabela_Select("*", "JK_EPREL_ZES", warunek, "", False, 0)
         For Each row_zes As DataRow In tabela.Rows
             Dim Wezel_Zestaw As TreeNode
             ' The text format Name[Status][yyyy-MM-dd][Anulowany] is parsed again when generating.
@@ -38,7 +38,7 @@ Partial Public Class Form1
             For Each row_model As DataRow In tabela_model.Rows
 
                 Dim Wezel_Model As TreeNode
-                Dim Wezel_Przyklad As TreeNode
+                Dim Wezel_Pole As TreeNode
                 ' After the first model, SelectedNode is the previous model, so step up to reach
                 ' the set node.
                 Dim Wezel_Parent As TreeNode = TreeView1.SelectedNode
@@ -55,61 +55,61 @@ Partial Public Class Form1
                 Dim Wezel_Opis As TreeNode = Wezel_Model.Nodes.Add("Opis")
                 Wezel_Opis.Name = Wezel_Model.Name & "_1"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Typ działania [" & row_model("JK_EPREL_MOD_Dzialanie") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_1"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Typ działania [" & row_model("JK_EPREL_MOD_Dzialanie") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_1"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Rozporządzenie (UE) [" & row_model("JK_EPREL_MOD_RozporzadzenieUE") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_2"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Rozporządzenie (UE) [" & row_model("JK_EPREL_MOD_RozporzadzenieUE") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_2"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Data rozpoczęcia sprzedaży [" & Format(row_model("JK_EPREL_MOD_Data_OD"), "yyyy-MM-dd") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_3"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Data rozpoczęcia sprzedaży [" & Format(row_model("JK_EPREL_MOD_Data_OD"), "yyyy-MM-dd") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_3"
 
                 ' The end date is shown only when the flag equals 1; otherwise "BRAK".
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Data zakończenia sprzedaży [" & IIf(row_model("JK_EPREL_MOD_Data_DO_jest") = 1, Format(row_model("JK_EPREL_MOD_Data_do"), "yyyy-MM-dd"), "BRAK") & "](optional)")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_4"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Data zakończenia sprzedaży [" & IIf(row_model("JK_EPREL_MOD_Data_DO_jest") = 1, Format(row_model("JK_EPREL_MOD_Data_do"), "yyyy-MM-dd"), "BRAK") & "](optional)")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_4"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Grupa produktowa [" & row_model("JK_EPREL_MOD_Grupa") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_5"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Grupa produktowa [" & row_model("JK_EPREL_MOD_Grupa") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_5"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("czy generować etykietę [" & IIf(row_model("JK_EPREL_MOD_Etykieta") = 1, "Tak", "Nie") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_6"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("czy generować etykietę [" & IIf(row_model("JK_EPREL_MOD_Etykieta") = 1, "Tak", "Nie") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_6"
 
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Ref. znaku towarowego [" & row_model("JK_EPREL_MOD_RefZnakuTow") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_7"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Ref. znaku towarowego [" & row_model("JK_EPREL_MOD_RefZnakuTow") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_7"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Nazwa dostawcy lub znak towarowy [" & row_model("JK_EPREL_MOD_NazwaDostawcy") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_8"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Nazwa dostawcy lub znak towarowy [" & row_model("JK_EPREL_MOD_NazwaDostawcy") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_8"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Ważone zużycie energii [" & row_model("JK_EPREL_MOD_Energia") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_9"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Ważone zużycie energii [" & row_model("JK_EPREL_MOD_Energia") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_9"
 
-                Wezel_Przyklad = Wezel_Opis.Nodes.Add("Klasa energetyczna [" & row_model("JK_EPREL_MOD_Klasa") & "]")
-                Wezel_Przyklad.Name = Wezel_Opis.Name & "_10"
+                Wezel_Pole = Wezel_Opis.Nodes.Add("Klasa energetyczna [" & row_model("JK_EPREL_MOD_Klasa") & "]")
+                Wezel_Pole.Name = Wezel_Opis.Name & "_10"
 
-                Dim Wezel_Standard As TreeNode = Wezel_Model.Nodes.Add("Dokumentacja")
-                Wezel_Standard.Name = Wezel_Model.Name & "_2"
+                Dim Wezel_Dokumentacja As TreeNode = Wezel_Model.Nodes.Add("Dokumentacja")
+                Wezel_Dokumentacja.Name = Wezel_Model.Name & "_2"
 
-                Dim Wezel_Ankieta As TreeNode
+                Dim Wezel_Dokument As TreeNode
 
-                Wezel_Ankieta = Wezel_Standard.Nodes.Add("CALCULATIONS [" & row_model("JK_EPREL_MOD_Dokumentacja_1") & "]")
-                Wezel_Ankieta.Name = Wezel_Standard.Name & "_1"
+                Wezel_Dokument = Wezel_Dokumentacja.Nodes.Add("CALCULATIONS [" & row_model("JK_EPREL_MOD_Dokumentacja_1") & "]")
+                Wezel_Dokument.Name = Wezel_Dokumentacja.Name & "_1"
 
                 ' When JedenPlik = 1, every documentation entry points at Dokumentacja_1.
-                Wezel_Ankieta = Wezel_Standard.Nodes.Add("GENERAL_DESCRIPTION [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_2")) & "]")
-                Wezel_Ankieta.Name = Wezel_Standard.Name & "_2"
+                Wezel_Dokument = Wezel_Dokumentacja.Nodes.Add("GENERAL_DESCRIPTION [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_2")) & "]")
+                Wezel_Dokument.Name = Wezel_Dokumentacja.Name & "_2"
 
-                Wezel_Ankieta = Wezel_Standard.Nodes.Add("MESURED_TECHNICAL_PARAMETERS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_3")) & "]")
-                Wezel_Ankieta.Name = Wezel_Standard.Name & "_3"
+                Wezel_Dokument = Wezel_Dokumentacja.Nodes.Add("MESURED_TECHNICAL_PARAMETERS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_3")) & "]")
+                Wezel_Dokument.Name = Wezel_Dokumentacja.Name & "_3"
 
-                Wezel_Ankieta = Wezel_Standard.Nodes.Add("REFERENCES_TO_HARMONISED_STANDARDS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_4")) & "]")
-                Wezel_Ankieta.Name = Wezel_Standard.Name & "_4"
+                Wezel_Dokument = Wezel_Dokumentacja.Nodes.Add("REFERENCES_TO_HARMONISED_STANDARDS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_4")) & "]")
+                Wezel_Dokument.Name = Wezel_Dokumentacja.Name & "_4"
 
-                Wezel_Ankieta = Wezel_Standard.Nodes.Add("SPECIFIC_PRECAUTIONS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_5")) & "]")
-                Wezel_Ankieta.Name = Wezel_Standard.Name & "_5"
+                Wezel_Dokument = Wezel_Dokumentacja.Nodes.Add("SPECIFIC_PRECAUTIONS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_5")) & "]")
+                Wezel_Dokument.Name = Wezel_Dokumentacja.Name & "_5"
 
-                Wezel_Ankieta = Wezel_Standard.Nodes.Add("TESTING_CONDITIONS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_6")) & "]")
-                Wezel_Ankieta.Name = Wezel_Standard.Name & "_6"
+                Wezel_Dokument = Wezel_Dokumentacja.Nodes.Add("TESTING_CONDITIONS [" & IIf(row_model("JK_EPREL_MOD_Dokumentacja_JedenPlik") = 1, row_model("JK_EPREL_MOD_Dokumentacja_1"), row_model("JK_EPREL_MOD_Dokumentacja_6")) & "]")
+                Wezel_Dokument.Name = Wezel_Dokumentacja.Name & "_6"
 
 
                 ' Selecting the model makes the next model of this set climb back to the set

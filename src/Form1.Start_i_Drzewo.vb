@@ -54,11 +54,11 @@ Partial Public Class Form1
         ' before the table check or Load can run.
         If Me.Tag = False Then End
 
-        Sprawdz_Tabele1()
+        Sprawdz_Tabele()
 
     End Sub
 
-    Private Sub Sprawdz_Tabele1()
+    Private Sub Sprawdz_Tabele()
         Dim _Tabela As DataTable
         ' The tables are created only when JK_EPREL_ZES is missing from sys.objects, so an
         ' existing database is never touched by sql.txt.

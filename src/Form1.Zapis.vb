@@ -218,27 +218,27 @@ Partial Public Class Form1
                     Dokument_Testing_Cond(0).Text = "TESTING_CONDITIONS [" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text, TextBox_Zalacznik_6.Text) & "]"
 
                     ' Unlike the insert, most values here are trimmed before they are written.
-                    zapytanie = "JK_EPREL_MOD_Dzialanie = N'" & ComboBox_Typ_Dzialania.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_RozporzadzenieUE = N'" & TextBox_Rozp_UE.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Data_OD = N'" & Format(DateTimePicker_Data_OD.Value, "yyyy-MM-dd") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Data_DO = N'" & Format(DateTimePicker_Data_DO.Value, "yyyy-MM-dd") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Data_DO_jest = " & IIf(DateTimePicker_Data_DO.Checked, 1, 0) & ", "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Etykieta = " & IIf(CheckBox_Generuj_Label.Checked, 1, 0) & ", "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_RefZnakuTow = N'" & TextBox_Ref_Znaku_Tow.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_NazwaDostawcy = N'" & TextBox_Nazwa_Dostawcy.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_KodOptima = N'" & ComboBox_TwrOPT.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Energia = N'" & TextBox_Zuzycie.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Klasa = N'" & ComboBox_Klasa.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Grupa = N'" & ComboBox_Grupa.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_JedenPlik = " & IIf(CheckBox_WspolnyZalacznik.Checked, 1, 0) & ", "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_1 = N'" & TextBox_Zalacznik_1.Text.Trim.Replace("'", "''") & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_2 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_2.Text.Trim.Replace("'", "''")) & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_3 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_3.Text.Trim.Replace("'", "''")) & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_4 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_4.Text.Trim.Replace("'", "''")) & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_5 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_5.Text.Trim.Replace("'", "''")) & "', "
-                    zapytanie = zapytanie & "JK_EPREL_MOD_Dokumentacja_6 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_6.Text.Trim.Replace("'", "''")) & "'"
+                    Zapytanie = "JK_EPREL_MOD_Dzialanie = N'" & ComboBox_Typ_Dzialania.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_RozporzadzenieUE = N'" & TextBox_Rozp_UE.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Data_OD = N'" & Format(DateTimePicker_Data_OD.Value, "yyyy-MM-dd") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Data_DO = N'" & Format(DateTimePicker_Data_DO.Value, "yyyy-MM-dd") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Data_DO_jest = " & IIf(DateTimePicker_Data_DO.Checked, 1, 0) & ", "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Etykieta = " & IIf(CheckBox_Generuj_Label.Checked, 1, 0) & ", "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_RefZnakuTow = N'" & TextBox_Ref_Znaku_Tow.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_NazwaDostawcy = N'" & TextBox_Nazwa_Dostawcy.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_KodOptima = N'" & ComboBox_TwrOPT.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Energia = N'" & TextBox_Zuzycie.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Klasa = N'" & ComboBox_Klasa.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Grupa = N'" & ComboBox_Grupa.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_JedenPlik = " & IIf(CheckBox_WspolnyZalacznik.Checked, 1, 0) & ", "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_1 = N'" & TextBox_Zalacznik_1.Text.Trim.Replace("'", "''") & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_2 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_2.Text.Trim.Replace("'", "''")) & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_3 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_3.Text.Trim.Replace("'", "''")) & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_4 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_4.Text.Trim.Replace("'", "''")) & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_5 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_5.Text.Trim.Replace("'", "''")) & "', "
+                    Zapytanie = Zapytanie & "JK_EPREL_MOD_Dokumentacja_6 = N'" & IIf(CheckBox_WspolnyZalacznik.Checked, TextBox_Zalacznik_1.Text.Replace("'", "''"), TextBox_Zalacznik_6.Text.Trim.Replace("'", "''")) & "'"
 
-                    ID_Zmiany = Tabela_WykonajPolecenie("UPDATE dbo.JK_EPREL_MOD set " & zapytanie & " where JK_EPREL_MOD_ID = " & Node_Model.Tag(1), False, 0)
+                    ID_Zmiany = Tabela_WykonajPolecenie("UPDATE dbo.JK_EPREL_MOD set " & Zapytanie & " where JK_EPREL_MOD_ID = " & Node_Model.Tag(1), False, 0)
                 End If
             End If
         End If
