@@ -47,7 +47,7 @@ Module Module_XML
                 End If
                 ' With no "]" the length is -1, so Mid throws and the Catch returns "".
                 pom = Mid(pom, 1, InStr(pom, "]") - 1)
-                Return pom.Trim & ""
+                Return pom.Trim
             Catch ex As Exception
                 Return ""
             End Try
@@ -61,9 +61,7 @@ Module Module_XML
     ''' keys "_1_x" and "_2_x".
     ''' </summary>
     Function JK_XML_Model(ByVal _node As TreeNode, ByVal _DaneKontaktowe As ArrayList) As String
-        Dim pom_ As String = ""
-        Dim pom__ As String = ""
-        Dim pom_ENERGY_CLASS As String
+        Dim pom As String = ""
 
         Dim _AKCJA As String = Oddaj_Wartosc(_node, "_1_1")
         ' Labels not listed here are passed through unchanged as OPERATION_TYPE.
@@ -78,68 +76,57 @@ Module Module_XML
                 _AKCJA = "PREREGISTER_PRODUCT_MODEL"
         End Select
 
-        pom__ &= "<productOperation OPERATION_ID=""Model ID " & _node.Tag(1) & """ OPERATION_TYPE=""" & SecurityElement.Escape(_AKCJA) & """>" & vbCrLf
-        pom__ &= "    <MODEL_VERSION>" & vbCrLf
-        pom__ &= "      <MODEL_IDENTIFIER>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "")) & "</MODEL_IDENTIFIER>" & vbCrLf
-        pom__ &= "      <SUPPLIER_NAME_OR_TRADEMARK>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_8")) & "</SUPPLIER_NAME_OR_TRADEMARK>" & vbCrLf
-        pom__ &= "      <DELEGATED_ACT>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_2")) & "</DELEGATED_ACT>" & vbCrLf
+        pom &= "<productOperation OPERATION_ID=""Model ID " & _node.Tag(1) & """ OPERATION_TYPE=""" & SecurityElement.Escape(_AKCJA) & """>" & vbCrLf
+        pom &= "    <MODEL_VERSION>" & vbCrLf
+        pom &= "      <MODEL_IDENTIFIER>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "")) & "</MODEL_IDENTIFIER>" & vbCrLf
+        pom &= "      <SUPPLIER_NAME_OR_TRADEMARK>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_8")) & "</SUPPLIER_NAME_OR_TRADEMARK>" & vbCrLf
+        pom &= "      <DELEGATED_ACT>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_2")) & "</DELEGATED_ACT>" & vbCrLf
 
-        pom__ &= "      <ENERGY_LABEL xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:ns6=""http://eprel.ener.ec.europa.eu/commonTypes/EnergyLabelTypes/v2"" xsi:type=""ns6:GeneratedEnergyLabel"">" & vbCrLf
+        pom &= "      <ENERGY_LABEL xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:ns6=""http://eprel.ener.ec.europa.eu/commonTypes/EnergyLabelTypes/v2"" xsi:type=""ns6:GeneratedEnergyLabel"">" & vbCrLf
 
         ' Only "Tak" gives true; any other value, including "", gives false.
-        pom__ &= "        <CONSIDER_GENERATED_LABEL_AS_PROVIDED>" & IIf(Oddaj_Wartosc(_node, "_1_6") = "Tak", "true", "false") & "</CONSIDER_GENERATED_LABEL_AS_PROVIDED>" & vbCrLf
-        pom__ &= "      </ENERGY_LABEL>" & vbCrLf
+        pom &= "        <CONSIDER_GENERATED_LABEL_AS_PROVIDED>" & IIf(Oddaj_Wartosc(_node, "_1_6") = "Tak", "true", "false") & "</CONSIDER_GENERATED_LABEL_AS_PROVIDED>" & vbCrLf
+        pom &= "      </ENERGY_LABEL>" & vbCrLf
 
-        pom__ &= "      <ON_MARKET_START_DATE>" & Oddaj_Wartosc(_node, "_1_3") & "</ON_MARKET_START_DATE>" & vbCrLf
+        pom &= "      <ON_MARKET_START_DATE>" & Oddaj_Wartosc(_node, "_1_3") & "</ON_MARKET_START_DATE>" & vbCrLf
         ' "BRAK" means there is no end date, so the element is left out.
         If Oddaj_Wartosc(_node, "_1_4") <> "BRAK" Then
-            pom__ &= "<ON_MARKET_END_DATE>" & Oddaj_Wartosc(_node, "_1_4") & "</ON_MARKET_END_DATE>" & vbCrLf
+            pom &= "<ON_MARKET_END_DATE>" & Oddaj_Wartosc(_node, "_1_4") & "</ON_MARKET_END_DATE>" & vbCrLf
         End If
         ' Besides returning the documentation block, this call creates the export folders and
         ' copies the attachment files.
-        pom__ &= JK_XML_Dokumenty(_node)
+        pom &= JK_XML_Dokumenty(_node)
 
-        pom__ &= "      <CONTACT_DETAILS xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xsi:type=""ns2:ModelSpecificContactDetails"">" & vbCrLf
+        pom &= "      <CONTACT_DETAILS xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xsi:type=""ns2:ModelSpecificContactDetails"">" & vbCrLf
         ' The list must hold at least four items in this order: name, address, phone and e-mail.
-        pom__ &= "        <CONTACT_NAME>" & SecurityElement.Escape(_DaneKontaktowe.Item(0) & "") & "</CONTACT_NAME>" & vbCrLf
-        pom__ &= "        <ADDRESS xmlns:ns5=""http://eprel.ener.ec.europa.eu/commonTypes/baseTypes/v1"" xsi:type=""ns5:SingleFieldAddress"">" & vbCrLf
-        pom__ &= "          <ADDRESS>" & SecurityElement.Escape(_DaneKontaktowe.Item(1) & "") & "</ADDRESS>" & vbCrLf
-        pom__ &= "        </ADDRESS>" & vbCrLf
-        pom__ &= "        <PHONE_NUMBER>" & SecurityElement.Escape(_DaneKontaktowe.Item(2) & "") & "</PHONE_NUMBER>" & vbCrLf
-        pom__ &= "        <EMAIL_ADDRESS>" & SecurityElement.Escape(_DaneKontaktowe.Item(3) & "") & "</EMAIL_ADDRESS>" & vbCrLf
-        pom__ &= "      </CONTACT_DETAILS>" & vbCrLf
+        pom &= "        <CONTACT_NAME>" & SecurityElement.Escape(_DaneKontaktowe.Item(0) & "") & "</CONTACT_NAME>" & vbCrLf
+        pom &= "        <ADDRESS xmlns:ns5=""http://eprel.ener.ec.europa.eu/commonTypes/baseTypes/v1"" xsi:type=""ns5:SingleFieldAddress"">" & vbCrLf
+        pom &= "          <ADDRESS>" & SecurityElement.Escape(_DaneKontaktowe.Item(1) & "") & "</ADDRESS>" & vbCrLf
+        pom &= "        </ADDRESS>" & vbCrLf
+        pom &= "        <PHONE_NUMBER>" & SecurityElement.Escape(_DaneKontaktowe.Item(2) & "") & "</PHONE_NUMBER>" & vbCrLf
+        pom &= "        <EMAIL_ADDRESS>" & SecurityElement.Escape(_DaneKontaktowe.Item(3) & "") & "</EMAIL_ADDRESS>" & vbCrLf
+        pom &= "      </CONTACT_DETAILS>" & vbCrLf
 
-        pom__ &= "      <PRODUCT_GROUP_DETAIL xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:ns5=""http://eprel.ener.ec.europa.eu/productModel/productGroups/lamp/v2"" xsi:type=""ns5:Lamp"">" & vbCrLf
+        pom &= "      <PRODUCT_GROUP_DETAIL xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns:ns5=""http://eprel.ener.ec.europa.eu/productModel/productGroups/lamp/v2"" xsi:type=""ns5:Lamp"">" & vbCrLf
 
-        pom_ENERGY_CLASS = Oddaj_Wartosc(_node, "_1_10")
-        Select Case pom_ENERGY_CLASS
-            Case "A+++"
-                pom_ENERGY_CLASS = "A\+\+\+"
-            Case "A++"
-                pom_ENERGY_CLASS = "A\+\+"
-            Case "A+"
-                pom_ENERGY_CLASS = "A\+"
-        End Select
-
-        pom__ &= "        <ENERGY_CLASS>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_10")) & "</ENERGY_CLASS>" & vbCrLf
+        pom &= "        <ENERGY_CLASS>" & SecurityElement.Escape(Oddaj_Wartosc(_node, "_1_10")) & "</ENERGY_CLASS>" & vbCrLf
         ' CDbl reads with the current culture, so a dot is turned into a comma first. Where comma
         ' is the decimal separator, "12.5" becomes 12.5 and rounds away from zero to 13.
-        pom__ &= "        <WEIGHTED_ENERGY_CONS>" & JK_MAX(Math.Round(CDbl(Oddaj_Wartosc(_node, "_1_9").ToString.Replace(".", ",")), 0, MidpointRounding.AwayFromZero), 1) & "</WEIGHTED_ENERGY_CONS>" & vbCrLf
+        pom &= "        <WEIGHTED_ENERGY_CONS>" & JK_MAX(Math.Round(CDbl(Oddaj_Wartosc(_node, "_1_9").Replace(".", ",")), 0, MidpointRounding.AwayFromZero), 1) & "</WEIGHTED_ENERGY_CONS>" & vbCrLf
 
 
-        pom__ &= "      </PRODUCT_GROUP_DETAIL>" & vbCrLf
-        pom__ &= "    </MODEL_VERSION>" & vbCrLf
-        pom__ &= "  </productOperation>" & vbCrLf
-        pom_ &= pom__
+        pom &= "      </PRODUCT_GROUP_DETAIL>" & vbCrLf
+        pom &= "    </MODEL_VERSION>" & vbCrLf
+        pom &= "  </productOperation>" & vbCrLf
 
-        Return pom_
+        Return pom
     End Function
 
 
     Function JK_XML_Dokumenty(ByVal _Node As TreeNode) As String
         Dim pom As String = ""
 
-        _path_XML = JK_LastChar(CStr(Rejestr_Odczytaj("Ścieżka do folderu zapisu plików XML", False)), "\")
+        _path_XML = JK_LastChar(Rejestr_Odczytaj("Ścieżka do folderu zapisu plików XML", False), "\")
 
         If Not System.IO.Directory.Exists(_path_XML) Then
             JK_Komunikat(_Tlo.Czerwony, _Ikona.fError,
