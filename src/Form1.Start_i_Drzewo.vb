@@ -8,10 +8,6 @@ Partial Public Class Form1
     Private _Nowy_Zestaw As Boolean = False
     Private _Nowy_Model As Boolean = False
 
-#Region " Pola Windows "
-
-#End Region
-
     Public Sub New()
 
         ' To wywołanie jest wymagane przez konstruktora projektanta.

@@ -1,4 +1,4 @@
-''' <summary>One test a job, through Form1 as the program starts it, on the MariaDB stand-in.</summary>
+''' <summary>The program's tasks, each through Form1 as the program starts it, on the MariaDB stand-in.</summary>
 Public Class Form1Tests
 
     <Fact>
